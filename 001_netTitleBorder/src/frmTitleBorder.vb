@@ -1,0 +1,6 @@
+''' <summary>
+''' Controls are declared in the designer part of this partial class.
+''' </summary>
+Public Class frmTitleBorder
+
+End Class

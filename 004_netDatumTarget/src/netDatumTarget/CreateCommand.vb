@@ -1,0 +1,16 @@
+Imports Autodesk.AutoCAD.Runtime
+Imports System.Windows.Forms
+Namespace netDatumTarget
+Public Class CreateCommand
+
+    <CommandMethod("CREATEDATUMTGT")>
+    Public Sub createRevList()
+        ' Global prefix is required because, inside this namespace, netDatumTarget names the
+        ' nested namespace.
+        Dim form As New Global.netDatumTarget.SelectTargetType
+        form.ShowDialog()
+
+    End Sub
+
+End Class
+End Namespace
