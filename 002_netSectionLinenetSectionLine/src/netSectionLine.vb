@@ -22,6 +22,35 @@ Public Class netSectionLine : Implements Autodesk.AutoCAD.Runtime.IExtensionAppl
     Public Sub Terminate() Implements Autodesk.AutoCAD.Runtime.IExtensionApplication.Terminate
 
     End Sub
+    Sub createSectionLine()
+        Dim startPt As Object
+        Dim endPt As Object
+        symbb = ThisDrawing.Application.GetInterfaceObject("SymBBAuto.McadSymbolBBMgr.25")
+        If ThisDrawing.ActiveSpace = AcActiveSpace.acPaperSpace Then
+            ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
+        End If
+        ' GetPoint raises an error when the prompt is cancelled; nothing has been added by then.
+        Try
+            startPt = ThisDrawing.Utility.GetPoint(, "Start point of section line: ")
+            endPt = ThisDrawing.Utility.GetPoint(startPt, "End point of section line: ")
+        Catch ex As System.Runtime.InteropServices.COMException
+            Exit Sub
+        End Try
+        Dim sectionLine As McadSectionLine
+        sectionLine = ThisDrawing.ModelSpace.AddCustomObject("AcmSectionLine")
+        sectionLine.SetToDefaults()
+        sectionLine.StartPoint = startPt
+        sectionLine.EndPoint = endPt
+        sectionLine.Update()
+        ThisDrawing.Regen(acAllViewports)
+    End Sub
+    Sub SectionLineStandard()
+        Dim sectionLineStd As McadSectionLineStandard
+        symbb = ThisDrawing.Application.GetInterfaceObject("SymBBAuto.McadSymbolBBMgr.25")
+        sectionLineStd = symbb.StandardMgr.CurrentStandard.SectionLineStandard
+        ThisDrawing.Utility.Prompt("Section line label: " & sectionLineStd.Label)
+        ThisDrawing.Utility.Prompt("Section line arrow size: " & sectionLineStd.ArrowSize)
+    End Sub
 End Class
 
 Public Class CreateCommand

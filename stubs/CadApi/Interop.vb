@@ -161,6 +161,8 @@ Namespace Autodesk.AutoCAD.Interop.Common
         ''' <summary>Makes the stand-in symbol class registered under that class name.</summary>
         Public Function AddCustomObject(ClassName As String) As Object
             Select Case ClassName
+                Case "AcmSectionLine"
+                    Return Add(New SymBBAuto.McadSectionLine())
                 Case Else
                     Throw New COMException("Unknown custom object class " & ClassName)
             End Select

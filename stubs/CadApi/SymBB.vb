@@ -7,10 +7,72 @@ Imports Autodesk.AutoCAD.Interop.Common
 Namespace SymBBAuto
     <ProgId("SymBBAuto.McadSymbolBBMgr.25")>
     Public Class McadSymbolBBMgr
+        Implements IMcadSymbolBBMgr3
         Public ReadOnly Property ScaleAreaMgr As McadScaleAreaMgr
+        Public ReadOnly Property StandardMgr As McadStandardMgr = New McadStandardMgr() Implements IMcadSymbolBBMgr3.StandardMgr
 
         Public Sub New(app As AcadApplication)
             ScaleAreaMgr = New McadScaleAreaMgr(app.ActiveDocument)
+        End Sub
+    End Class
+
+    Public Interface IMcadSymbolBBMgr3
+        ReadOnly Property StandardMgr As McadStandardMgr
+    End Interface
+
+    Public Interface IMcadStandardMgr
+        ReadOnly Property CurrentStandard As McadStandard
+    End Interface
+
+    Public Class McadStandardMgr
+        Implements IMcadStandardMgr
+        Public ReadOnly Property CurrentStandard As McadStandard = New McadStandard() Implements IMcadStandardMgr.CurrentStandard
+    End Class
+
+    ''' <summary>The current standard: one settings object for each kind of symbol.</summary>
+    Public Class McadStandard
+        Public ReadOnly Property SectionLineStandard As New McadSectionLineStandard()
+    End Class
+
+    ''' <summary>A symbol: its leader, the geometry it is attached to, and its defaults from the current standard.</summary>
+    Public Class McadSymbol
+        Inherits AcadEntity
+        Public Property Leader As Double()
+        Public Property AttachedGeometry As AcadmAuto.IMcadGeometry
+        Public Property AttachPoint As Double()
+
+        Public Overridable Sub SetToDefaults()
+        End Sub
+
+        Public Sub AddLeader(points As Object)
+            Leader = Copy(points)
+        End Sub
+
+        Public Sub AttachGeometry(geometry As Object, point As Object)
+            AttachedGeometry = geometry
+            AttachPoint = Copy(point)
+        End Sub
+
+        Protected Function CurrentStandard() As McadStandard
+            Return CType(Document.Application.GetInterfaceObject("SymBBAuto.McadSymbolBBMgr.25"), McadSymbolBBMgr).StandardMgr.CurrentStandard
+        End Function
+    End Class
+
+    Public Class McadSectionLineStandard
+        Public Property Label As String = "A"
+        Public Property ArrowSize As Double = 5
+    End Class
+
+    Public Class McadSectionLine
+        Inherits McadSymbol
+        Public Property StartPoint As Double()
+        Public Property EndPoint As Double()
+        Public Property Label As String
+        Public Property ArrowSize As Double
+
+        Public Overrides Sub SetToDefaults()
+            Label = CurrentStandard().SectionLineStandard.Label
+            ArrowSize = CurrentStandard().SectionLineStandard.ArrowSize
         End Sub
     End Class
 
