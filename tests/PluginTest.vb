@@ -27,34 +27,46 @@ Public MustInherit Class PluginTest
     Protected Sub Run(command As Action, input As String, ParamArray steps() As Action(Of Form))
         Console.SetIn(New StringReader(input))
         Dim pending As New Queue(Of Action(Of Form))(steps)
-        Dim busy As Boolean
+        ' The dialogs that a step is acting on; a dialog that such a step opens takes the next step.
+        Dim acting As New List(Of Form)
         Dim failure As Exception = Nothing
-        Using timer As New Windows.Forms.Timer With {.Interval = 50}
-            AddHandler timer.Tick,
-                Sub()
-                    Dim box As Form = OpenForms().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
-                    If box IsNot Nothing Then
-                        Messages.Add(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                        box.Close()
-                    ElseIf Not busy AndAlso pending.Count > 0 AndAlso OpenForms().Any(Function(f) f.Visible) Then
-                        busy = True
-                        Try
-                            pending.Dequeue()(OpenForms().Last(Function(f) f.Visible))
-                        Catch ex As Exception
-                            failure = ex
-                            pending.Clear()
-                        End Try
-                        busy = False
-                    End If
-                End Sub
-            timer.Start()
-            command()
-            Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
-            While (pending.Count > 0 OrElse busy) AndAlso DateTime.Now < deadline
-                Application.DoEvents()
-                Thread.Sleep(10)
-            End While
-        End Using
+        Dim timer As Windows.Forms.Timer = Nothing
+        ' Mono does not tick a timer again while its handler runs, so each step hands the driving
+        ' on to a new timer before it acts: a dialog that the step opens is then driven too.
+        Dim drive As Action =
+            Sub()
+                timer = New Windows.Forms.Timer With {.Interval = 50}
+                Dim own As Windows.Forms.Timer = timer
+                AddHandler own.Tick,
+                    Sub()
+                        Dim box As Form = OpenForms().FirstOrDefault(Function(f) f.GetType().Name.Contains("MessageBox"))
+                        Dim dialog As Form = OpenForms().LastOrDefault(Function(f) f.Visible)
+                        If box IsNot Nothing Then
+                            Messages.Add(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                            box.Close()
+                        ElseIf dialog IsNot Nothing AndAlso Not acting.Contains(dialog) AndAlso pending.Count > 0 Then
+                            own.Dispose()
+                            drive()
+                            acting.Add(dialog)
+                            Try
+                                pending.Dequeue()(dialog)
+                            Catch ex As Exception
+                                failure = ex
+                                pending.Clear()
+                            End Try
+                            acting.Remove(dialog)
+                        End If
+                    End Sub
+                own.Start()
+            End Sub
+        drive()
+        command()
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
+        While (pending.Count > 0 OrElse acting.Count > 0) AndAlso DateTime.Now < deadline
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        timer.Dispose()
         If failure IsNot Nothing Then Throw New Exception("A dialog step failed", failure)
         Assert.Empty(pending)
     End Sub

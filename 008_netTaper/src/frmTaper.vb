@@ -28,6 +28,11 @@ Public Class frmTaper
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        ' In the order of McadTaperSlopeSymType, which indexes this list.
+        symbolList(0) = "Taper 1"
+        symbolList(1) = "Taper 2"
+        symbolList(2) = "Slope 1"
+        symbolList(3) = "Slope 2"
 
     End Sub
 

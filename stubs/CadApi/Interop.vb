@@ -163,6 +163,8 @@ Namespace Autodesk.AutoCAD.Interop.Common
             Select Case ClassName
                 Case "AcmSectionLine"
                     Return Add(New SymBBAuto.McadSectionLine())
+                Case "AcmTaper"
+                    Return Add(New SymBBAuto.McadTaper())
                 Case Else
                     Throw New COMException("Unknown custom object class " & ClassName)
             End Select

@@ -32,6 +32,7 @@ Namespace SymBBAuto
     ''' <summary>The current standard: one settings object for each kind of symbol.</summary>
     Public Class McadStandard
         Public ReadOnly Property SectionLineStandard As New McadSectionLineStandard()
+        Public ReadOnly Property TaperStandard As New McadTaperStandard()
     End Class
 
     ''' <summary>A symbol: its leader, the geometry it is attached to, and its defaults from the current standard.</summary>
@@ -74,6 +75,58 @@ Namespace SymBBAuto
             Label = CurrentStandard().SectionLineStandard.Label
             ArrowSize = CurrentStandard().SectionLineStandard.ArrowSize
         End Sub
+    End Class
+
+    Public Enum McadTaperDimensionType
+        McadTaperDimensionTypePercentage = 0
+        McadTaperDimensionTypeRatio = 1
+    End Enum
+
+    ''' <summary>In the order of the settings dialog's format list: 1:X, X:1, X.</summary>
+    Public Enum McadTaperRatioFormatType
+        McadTaperRatioFormatType1X = 0
+        McadTaperRatioFormatTypeX1 = 1
+        McadTaperRatioFormatTypeX = 2
+    End Enum
+
+    Public Enum McadTaperSlopeSymType
+        mcadTaper = 0
+        mcadTaper2 = 1
+        mcadSlope = 2
+        mcadSlope2 = 3
+    End Enum
+
+    Public Enum McadOrientation
+        mcadLeft = 0
+        mcadRight = 1
+    End Enum
+
+    Public Class McadTaperStandard
+        ''' <summary>One 0/1 flag for each taper and slope symbol, in the order of McadTaperSlopeSymType.</summary>
+        Public Property OfferedSymbols As Integer() = {1, 1, 1, 1}
+        Private dimensionType As McadTaperDimensionType = McadTaperDimensionType.McadTaperDimensionTypeRatio
+        Private format As McadTaperRatioFormatType = McadTaperRatioFormatType.McadTaperRatioFormatType1X
+        Private separator As String = ":"
+
+        Public Sub GetDimensionType(ByRef type As McadTaperDimensionType, ByRef format As McadTaperRatioFormatType, ByRef separator As String)
+            type = dimensionType
+            format = Me.format
+            separator = Me.separator
+        End Sub
+
+        Public Sub SetDimensionType(type As McadTaperDimensionType, format As McadTaperRatioFormatType, separator As String)
+            dimensionType = type
+            Me.format = format
+            Me.separator = separator
+        End Sub
+    End Class
+
+    Public Class McadTaper
+        Inherits McadSymbol
+        Public Property SubSymbolType As McadTaperSlopeSymType
+        Public Property DisplayString As String
+        Public Property Orientation As McadOrientation
+        Public Property Inspect As Boolean
     End Class
 
     Public Enum McadScaleType
