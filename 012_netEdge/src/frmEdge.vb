@@ -13,6 +13,7 @@ Public Class frmEdge
     Dim activeDoc As Autodesk.AutoCAD.Interop.AcadDocument = acadApp.ActiveDocument
     Dim stdmgr As SymBBAuto.McadStandardMgr
     Dim edgeStd As SymBBAuto.McadEdgeStandard
+    'isSymSupported 변수를 통해 Symbol 및 Marker 표현 지원 여부 확인
     Public isSymSupported As Boolean
 
     Protected Friend Sub New()

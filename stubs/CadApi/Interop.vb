@@ -165,6 +165,8 @@ Namespace Autodesk.AutoCAD.Interop.Common
                     Return Add(New SymBBAuto.McadSectionLine())
                 Case "AcmTaper"
                     Return Add(New SymBBAuto.McadTaper())
+                Case "AmdtEdge"
+                    Return Add(New SymBBAuto.McadEdge())
                 Case Else
                     Throw New COMException("Unknown custom object class " & ClassName)
             End Select

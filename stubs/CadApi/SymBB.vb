@@ -30,9 +30,18 @@ Namespace SymBBAuto
     End Class
 
     ''' <summary>The current standard: one settings object for each kind of symbol.</summary>
+    Public Interface IMcadStandard4
+        ReadOnly Property SymbolStandardsSupported As String()
+        ReadOnly Property EdgeStandard As McadEdgeStandard
+    End Interface
+
     Public Class McadStandard
+        Implements IMcadStandard4
         Public ReadOnly Property SectionLineStandard As New McadSectionLineStandard()
         Public ReadOnly Property TaperStandard As New McadTaperStandard()
+        Public ReadOnly Property EdgeStandard As McadEdgeStandard = New McadEdgeStandard() Implements IMcadStandard4.EdgeStandard
+        ''' <summary>The symbol standards that this standard holds; settable so that a test can take one away.</summary>
+        Public Property SymbolStandardsSupported As String() = {"AmdtEdgeStd"} Implements IMcadStandard4.SymbolStandardsSupported
     End Class
 
     ''' <summary>A symbol: its leader, the geometry it is attached to, and its defaults from the current standard.</summary>
@@ -127,6 +136,83 @@ Namespace SymBBAuto
         Public Property DisplayString As String
         Public Property Orientation As McadOrientation
         Public Property Inspect As Boolean
+    End Class
+
+    Public Class McadEdgeStandard
+        Public Property Revision As String = "2000"
+        Public Property FullList As Boolean = True
+        Public Property AllAroundAllowed As Boolean = True
+        Public Property StandardNumAllowed As Boolean = True
+    End Class
+
+    Public Enum McadUndefinedSize
+        acmsUndefSizeNone = 0
+        acmsUndefSizeBur = 1
+        acmsUndefSizeNoBur = 2
+    End Enum
+
+    Public Enum McadUndefinedSizeDirection
+        acmsUndefSizeTop = 0
+        acmsUndefSizeSide = 1
+    End Enum
+
+    Public Interface IMcadEdge
+        Sub SetToDefaults()
+        Sub AddLeader(points As Object)
+        Sub AttachGeometry(geometry As Object, point As Object)
+    End Interface
+
+    Public Class McadEdge
+        Inherits McadSymbol
+        Implements IMcadEdge
+        Private upper As String
+        Private lower As String
+        Public Property Origin As Double()
+        Public Property SignValue As McadUndefinedSize
+        Public Property NewSymbolRev As Boolean
+        Public Property Majority As Boolean
+        Public Property AllAround As Boolean
+        Public Property StandardNumber As Boolean
+        Public Property Direction As Boolean
+        Public Property UndefsizeDirection As McadUndefinedSizeDirection
+
+        ''' <summary>The boundaries are text: empty, or a number.</summary>
+        Public Property MaxValue As String
+            Get
+                Return upper
+            End Get
+            Set(value As String)
+                upper = Boundary(value)
+            End Set
+        End Property
+
+        Public Property MinValue As String
+            Get
+                Return lower
+            End Get
+            Set(value As String)
+                lower = Boundary(value)
+            End Set
+        End Property
+
+        Private Shared Function Boundary(text As String) As String
+            If text <> "" AndAlso Not Double.TryParse(text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, Nothing) Then
+                Throw New COMException("Not a number: " & text)
+            End If
+            Return text
+        End Function
+
+        Private Sub EdgeDefaults() Implements IMcadEdge.SetToDefaults
+            SetToDefaults()
+        End Sub
+
+        Private Sub EdgeLeader(points As Object) Implements IMcadEdge.AddLeader
+            AddLeader(points)
+        End Sub
+
+        Private Sub EdgeGeometry(geometry As Object, point As Object) Implements IMcadEdge.AttachGeometry
+            AttachGeometry(geometry, point)
+        End Sub
     End Class
 
     Public Enum McadScaleType
