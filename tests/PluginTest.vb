@@ -53,6 +53,7 @@ Public MustInherit Class PluginTest
                             Catch ex As Exception
                                 failure = ex
                                 pending.Clear()
+                                OpenForms().ForEach(Sub(f) f.Close())
                             End Try
                             acting.Remove(dialog)
                         End If

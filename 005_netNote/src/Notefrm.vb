@@ -146,6 +146,12 @@ Public Class Notefrm
         txtNoteText.Text = note.NoteText
     End Sub
 
+    Private Function GetNoteStd() As McadNoteStandard
+        ' the note standard of the current standard
+        Dim symbb As McadSymbolBBMgr = activeDoc.Application.GetInterfaceObject("SymBBAuto.McadSymbolBBMgr.25")
+        Return symbb.StandardMgr.CurrentStandard.NoteStandard
+    End Function
+
 #Region "Convert indexing of templategroups of custom note to AcMcad note template group."
     ''' <summary>
     ''' Each result is a row of cbLeaderJust's item list, and AttachPointType is the inverse. Both
@@ -443,6 +449,8 @@ Public Class Notefrm
                 End If
             Else
                 MsgBox("Duplicated template name.")
+                ' The duplicate is not applied to the item, which keeps its old name for the rename.
+                e.CancelEdit = True
                 ' Reopens editing on the same item so the user can pick another name.
                 cbTemplateList.Items(e.Item).Selected = True
                 cbTemplateList.Focus()

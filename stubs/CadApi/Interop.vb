@@ -167,6 +167,8 @@ Namespace Autodesk.AutoCAD.Interop.Common
                     Return Add(New SymBBAuto.McadTaper())
                 Case "AmdtEdge"
                     Return Add(New SymBBAuto.McadEdge())
+                Case "AmdtNote"
+                    Return Add(New SymBBAuto.McadNote())
                 Case Else
                     Throw New COMException("Unknown custom object class " & ClassName)
             End Select

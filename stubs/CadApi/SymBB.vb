@@ -39,6 +39,7 @@ Namespace SymBBAuto
         Implements IMcadStandard4
         Public ReadOnly Property SectionLineStandard As New McadSectionLineStandard()
         Public ReadOnly Property TaperStandard As New McadTaperStandard()
+        Public ReadOnly Property NoteStandard As New McadNoteStandard()
         Public ReadOnly Property EdgeStandard As McadEdgeStandard = New McadEdgeStandard() Implements IMcadStandard4.EdgeStandard
         ''' <summary>The symbol standards that this standard holds; settable so that a test can take one away.</summary>
         Public Property SymbolStandardsSupported As String() = {"AmdtEdgeStd"} Implements IMcadStandard4.SymbolStandardsSupported
@@ -212,6 +213,123 @@ Namespace SymBBAuto
 
         Private Sub EdgeGeometry(geometry As Object, point As Object) Implements IMcadEdge.AttachGeometry
             AttachGeometry(geometry, point)
+        End Sub
+    End Class
+
+    Public Enum McadAlignmentType
+        mcadAlignLeft = 0
+        mcadAlignCenter = 1
+        mcadAlignRight = 2
+    End Enum
+
+    Public Enum McadNoteAttachPointType
+        mcadNoteAttachPointMiddleTopLine = 0
+        mcadNoteAttachPointBottomTopLine = 1
+        mcadNoteAttachPointMiddleAllText = 2
+        mcadNoteAttachPointMiddleCenter = 3
+        mcadNoteAttachPointMiddleBottomLine = 4
+        mcadNoteAttachPointTopLineReference = 5
+        MCadNoteAttachPointTtopLineReference = 6
+    End Enum
+
+    Public Enum McadNoteTemplateGroupType
+        mcadNoteNoTemplateGroup = 0
+        mcadNoteTemplateHoleDrilled = 1
+        mcadNoteTemplateHoleCounterBored = 2
+        mcadNoteTemplateHoleCountersink = 3
+        mcadNoteTemplateFillet = 4
+        mcadNoteTemplateChamfer = 5
+        mcadNoteTemplatePattern = 6
+        mcadNoteTemplatePart = 7
+        mcadNoteTemplateOther = 8
+    End Enum
+
+    Public Class McadNote
+        Inherits McadSymbol
+        Public Property Origin As Double()
+        Public Property NoteText As String
+        Public Property TextAlignment As McadAlignmentType
+        Public Property LeaderAttachPoint As McadNoteAttachPointType
+        Public Property Landing As Boolean
+
+        Public Overrides Sub SetToDefaults()
+            LeaderAttachPoint = CurrentStandard().NoteStandard.LeaderAttachPoint
+            Landing = CurrentStandard().NoteStandard.Landing
+        End Sub
+
+        Public Sub CreateNoteText(text As String)
+            NoteText = text
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The note defaults and the note templates: named texts in template groups, the default one
+    ''' first. A group is passed as an array whose first item is the group; Nothing is the group
+    ''' of the other templates.
+    ''' </summary>
+    Public Class McadNoteStandard
+        Public Property LeaderAttachPoint As McadNoteAttachPointType = McadNoteAttachPointType.mcadNoteAttachPointMiddleTopLine
+        Public Property Landing As Boolean = True
+        Private compatibleGroups As Integer()
+        Private ReadOnly templates As New Dictionary(Of McadNoteTemplateGroupType, List(Of String())) From {
+            {McadNoteTemplateGroupType.mcadNoteTemplateHoleDrilled, New List(Of String()) From {New String() {"DRILL", "DRILL THRU"}}},
+            {McadNoteTemplateGroupType.mcadNoteTemplateOther, New List(Of String()) From {New String() {"NOTE", "SEE NOTE"}}}}
+
+        ''' <summary>The template groups that fit the note's attached geometry: the hole groups for a circle, none for anything else.</summary>
+        Public Function GetFeatureTypes(note As McadNote) As Integer()
+            If TypeOf note.AttachedGeometry Is AcadCircle Then
+                Return {McadNoteTemplateGroupType.mcadNoteTemplateHoleDrilled, McadNoteTemplateGroupType.mcadNoteTemplateHoleCounterBored, McadNoteTemplateGroupType.mcadNoteTemplateHoleCountersink}
+            End If
+            Return Nothing
+        End Function
+
+        Public Sub SetCompatibilityCondition(groups As Integer())
+            compatibleGroups = groups
+        End Sub
+
+        ''' <summary>The compatible group at that index; Nothing (the other templates) when there is none.</summary>
+        Public Function GetTemplateGroup(index As Integer, compatible As Boolean) As Object
+            If compatibleGroups Is Nothing OrElse index > compatibleGroups.Length - 1 Then Return Nothing
+            Return New Integer() {compatibleGroups(index)}
+        End Function
+
+        Private Function Group(groups As Object) As List(Of String())
+            Dim type As McadNoteTemplateGroupType = McadNoteTemplateGroupType.mcadNoteTemplateOther
+            If groups IsNot Nothing Then type = CType(groups, Array).GetValue(0)
+            If Not templates.ContainsKey(type) Then templates(type) = New List(Of String())
+            Return templates(type)
+        End Function
+
+        Private Function Template(groups As Object, name As String) As String()
+            Return Group(groups).First(Function(t) t(0) = name)
+        End Function
+
+        ''' <summary>The group's template names, the default first; Nothing when it has none.</summary>
+        Public Function GetAllTemplates(groups As Object) As String()
+            If Group(groups).Count = 0 Then Return Nothing
+            Return Group(groups).Select(Function(t) t(0)).ToArray()
+        End Function
+
+        Public Function GetTemplateValue(groups As Object, name As String) As String
+            Return Template(groups, name)(1)
+        End Function
+
+        Public Sub AddTemplate(groups As Object, name As String, text As String, asDefault As Boolean)
+            Group(groups).Insert(If(asDefault, 0, Group(groups).Count), New String() {name, text})
+        End Sub
+
+        Public Sub DeleteTemplate(groups As Object, name As String)
+            Group(groups).Remove(Template(groups, name))
+        End Sub
+
+        Public Sub SetToDefaultTemplate(groups As Object, name As String)
+            Dim found As String() = Template(groups, name)
+            Group(groups).Remove(found)
+            Group(groups).Insert(0, found)
+        End Sub
+
+        Public Sub RenameTemplate(groups As Object, oldName As String, newName As String)
+            Template(groups, oldName)(0) = newName
         End Sub
     End Class
 

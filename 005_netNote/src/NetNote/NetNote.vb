@@ -39,7 +39,7 @@ Public Class NoteCommand
         'Create the note form
         Dim Noteform As New Notefrm
         'Show the dialog box
-        Noteform.ShowDialog()
+        If Noteform.display Then Noteform.ShowDialog()
     End Sub
 End Class
 End Namespace
