@@ -108,6 +108,37 @@ Partial Public Class frmDetail
 
     End Sub
 
+    ''' <summary>
+    ''' The dialog's starting values; the label pattern lies under the LMAC_PATH folder.
+    ''' </summary>
+    Private Sub Init()
+        Dim rb As ResultBuffer
+        ' Throws before any control is filled if LMAC_PATH is absent or has no value.
+        rb = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("LMAC_PATH")
+        Dim sFile As String = ""
+
+        Dim szName As String = ""
+
+        If IsNothing(rb) = False Then
+            If IsNothing(rb.AsArray(0).Value) Then
+                Throw New SystemException("LMAC_PATH is not set")
+            End If
+            szName = rb.AsArray(0).Value.ToString
+        Else
+            Throw New SystemException("LMAC_PATH is not set")
+        End If
+
+
+        sFile += szName
+
+        ckAnnoLeader.Checked = True
+        txtDetailScale.Text = 50
+
+        txtLabelName.Text = "DETAIL TITLE NAME"
+        ' The default pattern drawing path is built under the LMAC_PATH folder.
+        txtLabelPattern.Text = sFile + "2006\\Base drawings\\Pattern.dwg"
+    End Sub
+
     Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles Cancel.Click
         Me.Close()
     End Sub

@@ -169,6 +169,8 @@ Namespace Autodesk.AutoCAD.Interop.Common
                     Return Add(New SymBBAuto.McadEdge())
                 Case "AmdtNote"
                     Return Add(New SymBBAuto.McadNote())
+                Case "AmdtDetailSym"
+                    Return Add(New SymBBAuto.McadDetailSymbol())
                 Case Else
                     Throw New COMException("Unknown custom object class " & ClassName)
             End Select

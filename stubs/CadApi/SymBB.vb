@@ -333,6 +333,28 @@ Namespace SymBBAuto
         End Sub
     End Class
 
+    Public Class McadDetailSymbol
+        Inherits McadSymbol
+        Public Property SourceGeometry As AcadEntity
+        Public Property DetailScale As Double
+        Public Property ShowAnnotationLeader As Boolean
+        Public Property LabelPattern As String
+        Public Property LabelName As String
+        Public Property LabelPoint As Double()
+
+        ''' <summary>The detail's boundary: a circle or a closed polyline.</summary>
+        Public Sub SetSourceGeometry(boundary As AcadEntity)
+            If Not (TypeOf boundary Is AcadCircle OrElse (TypeOf boundary Is AcadLWPolyline AndAlso CType(boundary, AcadLWPolyline).Closed)) Then
+                Throw New COMException("The source geometry must be a circle or a closed polyline")
+            End If
+            SourceGeometry = boundary
+        End Sub
+
+        Public Sub CreateLabelEntity(point As Object)
+            LabelPoint = Copy(point)
+        End Sub
+    End Class
+
     Public Enum McadScaleType
         MCAD_SCALEAREA_TYPE_MODELLER = 0
         MCAD_SCALEAREA_TYPE_RULE_BASED = 1
