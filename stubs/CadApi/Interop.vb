@@ -171,6 +171,8 @@ Namespace Autodesk.AutoCAD.Interop.Common
                     Return Add(New SymBBAuto.McadNote())
                 Case "AmdtDetailSym"
                     Return Add(New SymBBAuto.McadDetailSymbol())
+                Case "AcmDatumTarget"
+                    Return Add(New SymBBAuto.McadDatumTarget())
                 Case Else
                     Throw New COMException("Unknown custom object class " & ClassName)
             End Select

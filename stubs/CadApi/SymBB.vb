@@ -355,6 +355,54 @@ Namespace SymBBAuto
         End Sub
     End Class
 
+    Public Enum McadTargetType
+        acmTargetNone = 0
+        acmTargetPoint = 1
+        acmTargetLine = 2
+        acmTargetRectangle = 3
+        acmTargetCircle = 4
+        acmTargetFistMate = 5
+    End Enum
+
+    Public Enum McadAttachPosition
+        acmAttachToLL = 0
+    End Enum
+
+    Public Class McadDatumTarget
+        Inherits McadSymbol
+        Private origin As Double()
+        Private lineEnd As Double()
+        Public Property TargetType As McadTargetType
+        Public Property DimensionValue As String
+        Public Property DatumValue As String
+        Public Property CircleRadius As Double
+        Public Property AttachedTarget As McadDatumTarget
+        Public Property AttachPosition As McadAttachPosition
+
+        Public Property TargetOrigin As Double()
+            Get
+                Return origin
+            End Get
+            Set(value As Double())
+                origin = Copy(value)
+            End Set
+        End Property
+
+        Public Property LineEndPoint As Double()
+            Get
+                Return lineEnd
+            End Get
+            Set(value As Double())
+                lineEnd = Copy(value)
+            End Set
+        End Property
+
+        Public Sub SetTargetAttach(target As McadDatumTarget, position As McadAttachPosition)
+            AttachedTarget = target
+            AttachPosition = position
+        End Sub
+    End Class
+
     Public Enum McadScaleType
         MCAD_SCALEAREA_TYPE_MODELLER = 0
         MCAD_SCALEAREA_TYPE_RULE_BASED = 1
