@@ -3,4 +3,7 @@
 ''' </summary>
 Public Class frmTitleBorder
 
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.Close()
+    End Sub
 End Class

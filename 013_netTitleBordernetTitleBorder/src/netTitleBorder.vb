@@ -4,8 +4,8 @@ Imports Autodesk.AutoCAD.GraphicsSystem
 Imports Autodesk.AutoCAD.Interop.Common
 
 ' This line is not mandatory, but improves loading performances
-<Assembly: Autodesk.AutoCAD.Runtime.ExtensionApplication(GetType(netTitleBorder.netTitleBorder.netTitleBorder))>
-<Assembly: Autodesk.AutoCAD.Runtime.CommandClass(GetType(netTitleBorder.netTitleBorder.CreateCommand))>
+<Assembly: Autodesk.AutoCAD.Runtime.ExtensionApplication(GetType(Global.netTitleBorder.netTitleBorder.netTitleBorder))>
+<Assembly: Autodesk.AutoCAD.Runtime.CommandClass(GetType(Global.netTitleBorder.netTitleBorder.CreateCommand))>
 
 ' This class is instantiated by Autodesk.AutoCAD.Runtime.ExtensionApplication
 ' attribute class, which watches for when your managed .dll is loaded to the
