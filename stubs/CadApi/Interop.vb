@@ -8,7 +8,7 @@ Namespace Autodesk.AutoCAD.Interop
     <ProgId("AutoCAD.Application.25")>
     Public Class AcadApplication
         ''' <summary>The application that GetObject attaches to: the last one made.</summary>
-        Public Shared Property Running As AcadApplication
+        Friend Shared Property Running As AcadApplication
         Private ReadOnly interfaceObjects As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
         Public ReadOnly Property ActiveDocument As AcadDocument
 
@@ -123,12 +123,6 @@ Namespace Autodesk.AutoCAD.Interop.Common
         Friend Sub New(document As AcadDocument)
             Me.document = document
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return entities.Count
-            End Get
-        End Property
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return entities.ToList().GetEnumerator()
