@@ -19,10 +19,10 @@ Public Class SectionLineTests
 
     <Fact>
     Sub PrintTheStandardsSettings()
-        Dim output As New StringWriter()
+        Dim output As New StringWriter(), original As TextWriter = Console.Out
         Console.SetOut(output)
         Run(AddressOf command.SectionLineStandard, "")
-        Console.SetOut(New StreamWriter(Console.OpenStandardOutput()) With {.AutoFlush = True})
+        Console.SetOut(original)
         Assert.Contains("Section line label: A", output.ToString())
         Assert.Contains("Section line arrow size: 5", output.ToString())
     End Sub

@@ -62,7 +62,7 @@ Namespace Autodesk.AutoCAD.Interop
         End Function
 
         Public Function GetDistance(Optional Point As Object = Nothing, Optional Prompt As Object = Nothing) As Double
-            Return Double.Parse(Ask(Prompt), CultureInfo.InvariantCulture)
+            Return Number(Ask(Prompt))
         End Function
 
         Public Sub GetEntity(ByRef PickedObject As Object, ByRef PickedPoint As Object, Optional Prompt As Object = Nothing)
@@ -87,15 +87,22 @@ Namespace Autodesk.AutoCAD.Interop
             Dim parts As String() = text.Split(","c)
             If parts.Length < 2 OrElse parts.Length > 3 Then Throw New COMException("Invalid point")
             For i As Integer = 0 To parts.Length - 1
-                point(i) = Double.Parse(parts(i), CultureInfo.InvariantCulture)
+                point(i) = Number(parts(i))
             Next
             Return point
+        End Function
+
+        ''' <summary>Input that is not a number fails as a cancelled prompt does.</summary>
+        Private Shared Function Number(text As String) As Double
+            Dim value As Double
+            If Not Double.TryParse(text, NumberStyles.Float, CultureInfo.InvariantCulture, value) Then Throw New COMException("Not a number: " & text)
+            Return value
         End Function
 
         ''' <summary>Reads an entity's id, optionally followed by the pick point ("7 2,3"); returns that point.</summary>
         Friend Function ReadPick(prompt As Object, ByRef entity As AcadEntity) As Double()
             Dim parts As String() = Ask(prompt).Split(New Char() {" "c}, 2, StringSplitOptions.RemoveEmptyEntries)
-            Dim id As Long = Long.Parse(parts(0).TrimStart("#"c), CultureInfo.InvariantCulture)
+            Dim id As Long = Number(parts(0).TrimStart("#"c))
             entity = document.ModelSpace.Cast(Of AcadEntity)().FirstOrDefault(Function(e) e.ObjectID = id)
             If entity Is Nothing Then Throw New COMException("No object with id " & id)
             Return If(parts.Length > 1, ParsePoint(parts(1)), New Double(2) {})

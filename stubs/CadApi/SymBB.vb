@@ -29,12 +29,12 @@ Namespace SymBBAuto
         Public ReadOnly Property CurrentStandard As McadStandard = New McadStandard() Implements IMcadStandardMgr.CurrentStandard
     End Class
 
-    ''' <summary>The current standard: one settings object for each kind of symbol.</summary>
     Public Interface IMcadStandard4
         ReadOnly Property SymbolStandardsSupported As String()
         ReadOnly Property EdgeStandard As McadEdgeStandard
     End Interface
 
+    ''' <summary>The current standard: one settings object for each kind of symbol.</summary>
     Public Class McadStandard
         Implements IMcadStandard4
         Public ReadOnly Property SectionLineStandard As New McadSectionLineStandard()
