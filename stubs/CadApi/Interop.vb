@@ -103,7 +103,7 @@ Namespace Autodesk.AutoCAD.Interop
         Friend Function ReadPick(prompt As Object, ByRef entity As AcadEntity) As Double()
             Dim parts As String() = Ask(prompt).Split(New Char() {" "c}, 2, StringSplitOptions.RemoveEmptyEntries)
             Dim id As Long = Number(parts(0).TrimStart("#"c))
-            entity = document.ModelSpace.Cast(Of AcadEntity)().FirstOrDefault(Function(e) e.ObjectID = id)
+            entity = document.ModelSpace.Find(id)
             If entity Is Nothing Then Throw New COMException("No object with id " & id)
             Return If(parts.Length > 1, ParsePoint(parts(1)), New Double(2) {})
         End Function
@@ -141,6 +141,11 @@ Namespace Autodesk.AutoCAD.Interop.Common
             nextId += 1
             entities.Add(entity)
             Return entity
+        End Function
+
+        ''' <summary>The object with that id; Nothing when there is none.</summary>
+        Friend Function Find(id As Long) As AcadEntity
+            Return entities.FirstOrDefault(Function(e) e.ObjectID = id)
         End Function
 
         Friend Sub Remove(entity As AcadEntity)

@@ -82,8 +82,10 @@ Namespace SymBBAuto
         Public Property ArrowSize As Double
 
         Public Overrides Sub SetToDefaults()
-            Label = CurrentStandard().SectionLineStandard.Label
-            ArrowSize = CurrentStandard().SectionLineStandard.ArrowSize
+            With CurrentStandard().SectionLineStandard
+                Label = .Label
+                ArrowSize = .ArrowSize
+            End With
         End Sub
     End Class
 
@@ -253,8 +255,10 @@ Namespace SymBBAuto
         Public Property Landing As Boolean
 
         Public Overrides Sub SetToDefaults()
-            LeaderAttachPoint = CurrentStandard().NoteStandard.LeaderAttachPoint
-            Landing = CurrentStandard().NoteStandard.Landing
+            With CurrentStandard().NoteStandard
+                LeaderAttachPoint = .LeaderAttachPoint
+                Landing = .Landing
+            End With
         End Sub
 
         Public Sub CreateNoteText(text As String)
@@ -417,7 +421,7 @@ Namespace SymBBAuto
 
         ''' <summary>A scale area owned by that closed polyline; Nothing for any other entity.</summary>
         Public Function CreateScaleArea(ownerId As Long) As McadScaleArea
-            Dim owner As AcadLWPolyline = document.ModelSpace.OfType(Of AcadLWPolyline)().FirstOrDefault(Function(p) p.ObjectID = ownerId)
+            Dim owner As AcadLWPolyline = TryCast(document.ModelSpace.Find(ownerId), AcadLWPolyline)
             If owner Is Nothing OrElse Not owner.Closed Then Return Nothing
             Return document.ModelSpace.Add(New McadScaleArea With {.Owner = owner})
         End Function
