@@ -28,9 +28,9 @@ Public Class DetailTests
     End Sub
 
     <Fact>
-    Sub ABadScaleNoPickOrAWrongEntityShowTheDialogAgain()
+    Sub ABadScaleNoPickAWrongEntityOrNoCentreShowTheDialogAgainAndLeaveNoSymbol()
         Dim line As AcadLine = App.ActiveDocument.ModelSpace.AddLine(New Double() {0, 0, 0}, New Double() {1, 1, 0})
-        Run(AddressOf command.ShowNet, vbLf & line.ObjectID & vbLf,
+        Run(AddressOf command.ShowNet, vbLf & line.ObjectID & vbLf & circle.ObjectID & vbLf & vbLf,
             Sub(dialog)
                 Find(Of TextBox)(dialog, "txtDetailScale").Text = "abc"
                 Click(dialog, "Ok")
@@ -40,9 +40,11 @@ Public Class DetailTests
                 Assert.True(dialog.Visible)
                 Click(dialog, "Ok")
                 Assert.True(dialog.Visible)
+                Click(dialog, "Ok")
+                Assert.True(dialog.Visible)
             End Sub)
         Assert.Equal({"Invalid input! Please input a numeric value for scale", "No object selected", "Invalid object selected! "}, Messages)
-        Assert.All(Drawing.OfType(Of McadDetailSymbol)(), Sub(detail) Assert.Null(detail.SourceGeometry))
+        Assert.Empty(Drawing.OfType(Of McadDetailSymbol)())
     End Sub
 
     <Fact>

@@ -41,6 +41,7 @@ Public Class EdgeTests
             End Sub)
         Assert.Equal({"Invalid input for lower or upper boundary!"}, Messages)
         Assert.True(OpenForms().Single().Visible)
+        Assert.Empty(Drawing.OfType(Of McadEdge)())
     End Sub
 
     <Fact>

@@ -35,7 +35,7 @@ Public Class TaperTests
     End Sub
 
     <Fact>
-    Sub SettingsChangeTheStandardThatTheNextDialogLoads()
+    Sub SettingsChangeTheStandardThatTheNextDialogLoadsAndCancelDeletesTheTaper()
         Run(AddressOf command.taper, "",
             Sub(taper) Click(taper, "btnSettings"),
             Sub(settings)
@@ -53,6 +53,7 @@ Public Class TaperTests
                 Click(settings, "btnSettingsOk")
             End Sub,
             Sub(taper) Click(taper, "btnCancel"))
+        Assert.Empty(Drawing)
         Dim type As McadTaperDimensionType, format As McadTaperRatioFormatType, separator As String = Nothing
         TaperStandard().GetDimensionType(type, format, separator)
         Assert.Equal(McadTaperDimensionType.McadTaperDimensionTypeRatio, type)

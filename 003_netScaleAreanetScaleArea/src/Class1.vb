@@ -120,7 +120,7 @@ Public Class netScaleArea
             ThisDrawing.ActiveSpace = AcActiveSpace.acModelSpace
         End If
         ' GetEntity raises an error when nothing is picked, leaving ent as Nothing. This stays in
-        ' effect for the rest of the method.
+        ' effect until the scale area is found.
         On Error Resume Next
         ThisDrawing.Utility.GetEntity(ent, Nothing, "Select scale area to modify:")
         If ent Is Nothing Then
@@ -135,6 +135,7 @@ Public Class netScaleArea
             MsgBox("Fail to find scale area")
             Exit Sub
         End If
+        On Error GoTo 0
         objScaleArea.ScaleType = SymBBAuto.McadScaleType.MCAD_SCALEAREA_TYPE_RULE_BASED
         objScaleArea.LengthScalingFactor = 0.5
         objScaleArea.DeleteViewPort()

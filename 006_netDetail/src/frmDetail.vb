@@ -50,6 +50,7 @@ Partial Public Class frmDetail
 
         If source_obj Is Nothing Then
             MsgBox("No object selected", vbExclamation, "warning")
+            dSym.Delete()
             Me.Show()
             Exit Sub
         End If
@@ -61,6 +62,7 @@ Partial Public Class frmDetail
             dSym.SetSourceGeometry(source_obj)
         Catch
             MsgBox("Invalid object selected! ", vbOKOnly + 48, "Error")
+            dSym.Delete()
             Me.Show()
             Exit Sub
         End Try
@@ -80,6 +82,7 @@ Partial Public Class frmDetail
         End Try
 
         If labelPlacementPoint Is Nothing Then
+            dSym.Delete()
             Me.Show()
             Exit Sub
         End If
@@ -90,6 +93,7 @@ Partial Public Class frmDetail
 
         reg = Autodesk.AutoCAD.Interop.Common.AcRegenType.acActiveViewport
         activeDoc.Regen(reg)
+        Me.Close()
 
     End Sub
 

@@ -21,6 +21,8 @@ Public Class frmTaper
     ''' whether or not changes are applied.
     ''' </summary>
     Public taper As SymBBAuto.McadTaper = activeDoc.ModelSpace.AddCustomObject("AcmTaper")
+    ' Set once changes reach the taper; Cancel deletes a taper that none reached.
+    Dim applied As Boolean
 
     Public Sub New()
 
@@ -82,10 +84,12 @@ Public Class frmTaper
         Dim dlg As New frmSettings
         dlg.initialize(taperStd)
         Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(dlg)
+        dlg.Dispose()
 
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        If Not applied Then taper.Delete()
         Close()
 
     End Sub
@@ -111,6 +115,7 @@ Public Class frmTaper
         taper.Inspect = ckFrame.Checked
 
         taper.Update()
+        applied = True
         activeDoc.Regen(Autodesk.AutoCAD.Interop.Common.AcRegenType.acActiveViewport)
 
     End Sub

@@ -143,6 +143,7 @@ Public Class frmEdge
             edgeSymbol.MinValue = txtMinValue.Text
         Catch ex As Exception
             MsgBox("Invalid input for lower or upper boundary!", MsgBoxStyle.Exclamation, "warning")
+            edgeSymbol.Delete()
             Show()
             Exit Sub
         End Try

@@ -9,6 +9,7 @@ Public Class CreateCommand
         ' nested namespace.
         Dim form As New Global.netDatumTarget.SelectTargetType
         form.ShowDialog()
+        form.Dispose()
 
     End Sub
 
