@@ -27,7 +27,7 @@ Public Class netScaleArea
         Dim scaleAreaOwnerEntityIDs(1) As Object
         Dim ptCoordinate(7) As Double
         Dim ptCenter(2) As Double
-        Dim intRadius As Double
+        Dim dblRadius As Double
         Dim pt1(2) As Double
         Dim pt2(2) As Double
         symbb = ThisDrawing.Application.GetInterfaceObject("SymBBAuto.McadSymbolBBMgr.25")
@@ -58,9 +58,9 @@ Public Class netScaleArea
         ptCenter(0) = 1.4
         ptCenter(1) = 1.3
         ptCenter(2) = 0
-        intRadius = 0.5
+        dblRadius = 0.5
         Dim objCircle As AcadCircle
-        objCircle = ThisDrawing.ModelSpace.AddCircle(ptCenter, intRadius)
+        objCircle = ThisDrawing.ModelSpace.AddCircle(ptCenter, dblRadius)
         scaleAreaOwnerEntityIDs(0) = objCircle.ObjectID
         objCircle.Update()
 
