@@ -72,8 +72,8 @@ Public Class SelectTargetType
         End If
         ' Only an existing datum target is accepted. Any other entity ends the attach step and
         ' shows the dialog again.
-        Dim tmp1 As SymBBAuto.McadDatumTarget = TryCast(pickEnt, SymBBAuto.McadDatumTarget)
-        If tmp1 Is Nothing Then
+        Dim pickedTarget As SymBBAuto.McadDatumTarget = TryCast(pickEnt, SymBBAuto.McadDatumTarget)
+        If pickedTarget Is Nothing Then
             Me.Show()
             Exit Sub
         End If
@@ -81,7 +81,7 @@ Public Class SelectTargetType
         datumTgt.TargetType = SymBBAuto.McadTargetType.acmTargetFistMate
         SetDefValues(datumTgt)
         ' The new target is tied to the picked one at position acmAttachToLL.
-        datumTgt.SetTargetAttach(tmp1, SymBBAuto.McadAttachPosition.acmAttachToLL)
+        datumTgt.SetTargetAttach(pickedTarget, SymBBAuto.McadAttachPosition.acmAttachToLL)
 
     End Sub
 
