@@ -89,16 +89,15 @@ Public Class SelectTargetType
         ' The Mechanical application object is fetched again on each call. Its ProgID version must
         ' match the AutoCAD one used for acadApp.
         acmApp = activeDoc.Application.GetInterfaceObject("AcadmAuto.AcadmApplication.25")
-        Dim util1 As AcadmAuto.McadUtility = acmApp.ActiveDocument.utility
+        Dim mcUtil As AcadmAuto.McadUtility = acmApp.ActiveDocument.utility
 
         ' If the pick throws, point1 stays at (0,0,0) and objGeomFromPick stays Nothing, so
         ' AttachGeometry is skipped.
         Dim point1(2) As Double
         Dim objGeomFromPick As AcadmAuto.IMcadGeometry = Nothing
         Try
-            Dim objType As Object = Nothing
-            Dim Pick As AcadmAuto.McadPick = util1.Pick("select object to attach:", objType)
-            objGeomFromPick = util1.GetObjectFromPick(Pick)
+            Dim Pick As AcadmAuto.McadPick = mcUtil.Pick("select object to attach:", mcGeometry)
+            objGeomFromPick = mcUtil.GetObjectFromPick(Pick)
             Dim pt As GEAuto.GePoint = Pick.PickPoint
             point1(0) = pt.X
             point1(1) = pt.Y
