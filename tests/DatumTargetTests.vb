@@ -6,7 +6,7 @@ Public Class DatumTargetTests
 
     ''' <summary>Runs the command, chooses that target type and OK, and answers the prompts.</summary>
     Private Function Place(type As String, input As String) As McadDatumTarget
-        Run(AddressOf command.createRevList, input,
+        Run(AddressOf command.createDatumTarget, input,
             Sub(dialog)
                 Find(Of RadioButton)(dialog, type).Checked = True
                 Click(dialog, "OK_Button")

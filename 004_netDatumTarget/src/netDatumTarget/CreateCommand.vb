@@ -4,7 +4,7 @@ Namespace netDatumTarget
 Public Class CreateCommand
 
     <CommandMethod("CREATEDATUMTGT")>
-    Public Sub createRevList()
+    Public Sub createDatumTarget()
         ' Global prefix is required because, inside this namespace, netDatumTarget names the
         ' nested namespace.
         Dim form As New Global.netDatumTarget.SelectTargetType
