@@ -85,16 +85,16 @@ Public Class frmEdge
         Hide()
         'select entity for attaching
         Dim devicePt(0 To 2) As Double
-        Dim aaaGeometry As AcadmAuto.IMcadGeometry = Nothing
-        ' A failed pick only warns: aaaGeometry stays Nothing and devicePt stays (0, 0, 0), so the
+        Dim objGeomFromPick As AcadmAuto.IMcadGeometry = Nothing
+        ' A failed pick only warns: objGeomFromPick stays Nothing and devicePt stays (0, 0, 0), so the
         ' symbol is placed unattached at that origin.
         Try
             Dim pickEntity As AcadmAuto.McadPick = acmUt.Pick("select object to attach:", AcadmAuto.McadObjectType.acmObjSupported, False, False)
-            aaaGeometry = CType(acmUt, AcadmAuto.IMcadUtility3).GetObjectFromPick(pickEntity)
-            Dim poids As GEAuto.GePoint = pickEntity.PickPoint
-            devicePt(0) = poids.X
-            devicePt(1) = poids.Y
-            devicePt(2) = poids.Z
+            objGeomFromPick = CType(acmUt, AcadmAuto.IMcadUtility3).GetObjectFromPick(pickEntity)
+            Dim pt As GEAuto.GePoint = pickEntity.PickPoint
+            devicePt(0) = pt.X
+            devicePt(1) = pt.Y
+            devicePt(2) = pt.Z
         Catch ex As SystemException
             MsgBox("No object selected.", MsgBoxStyle.Exclamation, "warning")
         End Try
@@ -134,8 +134,8 @@ Public Class frmEdge
         edgeSymbol.Origin = devicePt
         CType(edgeSymbol, SymBBAuto.IMcadEdge).SetToDefaults()
         CType(edgeSymbol, SymBBAuto.IMcadEdge).AddLeader(wcrdLeader)
-        If Not Object.ReferenceEquals(aaaGeometry, Nothing) Then
-            CType(edgeSymbol, SymBBAuto.IMcadEdge).AttachGeometry(aaaGeometry, devicePt)
+        If Not Object.ReferenceEquals(objGeomFromPick, Nothing) Then
+            CType(edgeSymbol, SymBBAuto.IMcadEdge).AttachGeometry(objGeomFromPick, devicePt)
         End If
 
         Try
