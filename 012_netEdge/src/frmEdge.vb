@@ -168,7 +168,7 @@ Public Class frmEdge
     ''' <summary>
     ''' Majority excludes All Around: checking it clears and locks All Around.
     ''' </summary>
-    Private Sub cbMajority_CheckedChanged(sender As Object, e As EventArgs) Handles ckMajority.CheckedChanged
+    Private Sub ckMajority_CheckedChanged(sender As Object, e As EventArgs) Handles ckMajority.CheckedChanged
         If CType(sender, CheckBox).Checked = True Then
             ckAllAround.Checked = False
             ckAllAround.Enabled = False
