@@ -107,7 +107,7 @@ Public Class frmEdge
 
         ' A cancelled or failed GetPoint leaves Nothing; no symbol is created yet, so the dialog
         ' just reopens.
-        If Object.ReferenceEquals(startPt, Nothing) Then
+        If startPt Is Nothing Then
             Show() : Exit Sub
         End If
         ' Start point x, y, z in 0 to 2, next point x, y, z in 3 to 5.
@@ -122,7 +122,7 @@ Public Class frmEdge
         Catch ex As SystemException
         End Try
 
-        If Object.ReferenceEquals(nextPt, Nothing) Then
+        If nextPt Is Nothing Then
             Show() : Exit Sub
         End If
         wcrdLeader(3) = CDbl(nextPt(0))
@@ -134,7 +134,7 @@ Public Class frmEdge
         edgeSymbol.Origin = devicePt
         CType(edgeSymbol, SymBBAuto.IMcadEdge).SetToDefaults()
         CType(edgeSymbol, SymBBAuto.IMcadEdge).AddLeader(wcrdLeader)
-        If Not Object.ReferenceEquals(objGeomFromPick, Nothing) Then
+        If objGeomFromPick IsNot Nothing Then
             CType(edgeSymbol, SymBBAuto.IMcadEdge).AttachGeometry(objGeomFromPick, devicePt)
         End If
 
