@@ -112,9 +112,9 @@ Public Class frmEdge
         End If
         ' Start point x, y, z in 0 to 2, next point x, y, z in 3 to 5.
         Dim wcrdLeader = New Double(0 To 5) {}
-        wcrdLeader(0) = CDbl(startPt(0))
-        wcrdLeader(1) = CDbl(startPt(1))
-        wcrdLeader(2) = CDbl(startPt(2))
+        wcrdLeader(0) = startPt(0)
+        wcrdLeader(1) = startPt(1)
+        wcrdLeader(2) = startPt(2)
 
         Dim nextPt As Object = Nothing
         Try
@@ -125,12 +125,12 @@ Public Class frmEdge
         If nextPt Is Nothing Then
             Show() : Exit Sub
         End If
-        wcrdLeader(3) = CDbl(nextPt(0))
-        wcrdLeader(4) = CDbl(nextPt(1))
-        wcrdLeader(5) = CDbl(nextPt(2))
+        wcrdLeader(3) = nextPt(0)
+        wcrdLeader(4) = nextPt(1)
+        wcrdLeader(5) = nextPt(2)
 
 
-        Dim edgeSymbol As SymBBAuto.McadEdge = CType(activeDoc.ModelSpace.AddCustomObject("AmdtEdge"), SymBBAuto.McadEdge)
+        Dim edgeSymbol As SymBBAuto.McadEdge = activeDoc.ModelSpace.AddCustomObject("AmdtEdge")
         edgeSymbol.Origin = devicePt
         CType(edgeSymbol, SymBBAuto.IMcadEdge).SetToDefaults()
         CType(edgeSymbol, SymBBAuto.IMcadEdge).AddLeader(wcrdLeader)
