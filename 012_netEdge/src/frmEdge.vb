@@ -111,7 +111,7 @@ Public Class frmEdge
             Show() : Exit Sub
         End If
         ' Start point x, y, z in 0 to 2, next point x, y, z in 3 to 5.
-        Dim wcrdLeader = New Double(0 To 5) {}
+        Dim wcrdLeader(0 To 5) As Double
         wcrdLeader(0) = startPt(0)
         wcrdLeader(1) = startPt(1)
         wcrdLeader(2) = startPt(2)
