@@ -42,7 +42,7 @@ Public Class frmSettings
     '*********************************************************************************************
     '           Response to the ok button.  Set the new values
     '********************************************************************************************
-    Private Sub m_settingsOk_Click(sender As Object, e As EventArgs) Handles btnSettingsOk.Click
+    Private Sub btnSettingsOk_Click(sender As Object, e As EventArgs) Handles btnSettingsOk.Click
 
         ' get the field values
         Dim separator As String = txtSeparator.Text
@@ -65,7 +65,7 @@ Public Class frmSettings
     '*********************************************************************************************
     '           Response to the cancel button.  Close the form
     '********************************************************************************************
-    Private Sub m_settingsCancel_Click(sender As Object, e As EventArgs) Handles btnSettingsCancel.Click
+    Private Sub btnSettingsCancel_Click(sender As Object, e As EventArgs) Handles btnSettingsCancel.Click
 
         Me.Close()
 
