@@ -61,7 +61,7 @@ Partial Public Class frmDetail
         Try
             dSym.SetSourceGeometry(source_obj)
         Catch
-            MsgBox("Invalid object selected! ", vbOKOnly + 48, "Error")
+            MsgBox("Invalid object selected! ", vbOKOnly + vbExclamation, "Error")
             dSym.Delete()
             Me.Show()
             Exit Sub
