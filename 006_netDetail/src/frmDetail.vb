@@ -39,7 +39,6 @@ Partial Public Class frmDetail
         ' Ask user to select the source geometry
         Dim source_obj As Autodesk.AutoCAD.Interop.Common.AcadEntity = Nothing
         Dim picked_point As Double() = New Double(2) {}
-        Dim reg As Autodesk.AutoCAD.Interop.Common.AcRegenType
 
         Try
             ' Cancelling the pick throws; it is swallowed so source_obj stays Nothing and is
@@ -91,8 +90,7 @@ Partial Public Class frmDetail
         dSym.CreateLabelEntity(labelPlacementPoint)
         dSym.Update()
 
-        reg = Autodesk.AutoCAD.Interop.Common.AcRegenType.acActiveViewport
-        activeDoc.Regen(reg)
+        activeDoc.Regen(Autodesk.AutoCAD.Interop.Common.AcRegenType.acActiveViewport)
         Me.Close()
 
     End Sub
