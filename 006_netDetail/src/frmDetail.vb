@@ -117,8 +117,6 @@ Partial Public Class frmDetail
         Dim rb As ResultBuffer
         ' Throws before any control is filled if LMAC_PATH is absent or has no value.
         rb = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("LMAC_PATH")
-        Dim sFile As String = ""
-
         Dim szName As String = ""
 
         If IsNothing(rb) = False Then
@@ -131,14 +129,12 @@ Partial Public Class frmDetail
         End If
 
 
-        sFile += szName
-
         ckAnnoLeader.Checked = True
         txtDetailScale.Text = 50
 
         txtLabelName.Text = "DETAIL TITLE NAME"
         ' The default pattern drawing path is built under the LMAC_PATH folder.
-        txtLabelPattern.Text = sFile + "2006\\Base drawings\\Pattern.dwg"
+        txtLabelPattern.Text = szName + "2006\\Base drawings\\Pattern.dwg"
     End Sub
 
     Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles Cancel.Click
