@@ -32,9 +32,9 @@ Public Class SelectTargetType
         ElseIf linebtn.Checked Then
             CreateLineDatumTarget(datumTgt)
         ElseIf rectanglebtn.Checked Then
-            CreateRectDatumtarget(datumTgt)
+            CreateRectDatumTarget(datumTgt)
         ElseIf circlebtn.Checked Then
-            CreateCircDatumtarget(datumTgt)
+            CreateCircDatumTarget(datumTgt)
         End If
         Me.DialogResult = DialogResult.OK
         Me.Close()
@@ -206,7 +206,7 @@ Public Class SelectTargetType
 
     End Sub
 
-    Private Sub CreateRectDatumtarget(ByRef datumTgt As SymBBAuto.McadDatumTarget)
+    Private Sub CreateRectDatumTarget(ByRef datumTgt As SymBBAuto.McadDatumTarget)
         datumTgt.TargetType = SymBBAuto.McadTargetType.acmTargetRectangle
         SetDefValues(datumTgt)
         acmApp = activeDoc.Application.GetInterfaceObject("AcadmAuto.AcadmApplication.25")
@@ -261,7 +261,7 @@ Public Class SelectTargetType
         End If
     End Sub
 
-    Private Sub CreateCircDatumtarget(ByRef datumTgt As SymBBAuto.McadDatumTarget)
+    Private Sub CreateCircDatumTarget(ByRef datumTgt As SymBBAuto.McadDatumTarget)
         datumTgt.TargetType = SymBBAuto.McadTargetType.acmTargetCircle
         SetDefValues(datumTgt)
         acmApp = activeDoc.Application.GetInterfaceObject("AcadmAuto.AcadmApplication.25")
